@@ -110,7 +110,7 @@ Public Class Form1
 
     Private Sub btnSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAs.Click
         If AxOfficeViewer1.IsOpened = True Then
-
+            AxOfficeViewer1.SaveOfficeFileDialog()
         End If
     End Sub
 
