@@ -1,8 +1,7 @@
 Public Class ServerTests
-    Implements IDisposable
+    Inherits FormTest
 
     Private Shared ReadOnly Port As Integer = StartServer()
-    Private ReadOnly Form As New OfficeViewer.Form1
 
     Private Shared Function StartServer() As Integer
         Dim port = FreePort()
@@ -21,11 +20,6 @@ Public Class ServerTests
 
     Public Sub New()
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Port)
-        Form.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Dispose()
     End Sub
 
     <Fact>

@@ -1,5 +1,20 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>Shows a fresh Form1 for each test, as the program opens it, and closes it after.</summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected ReadOnly Form As New OfficeViewer.Form1
+
+    Public Sub New()
+        Form.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Form.Dispose()
+    End Sub
+End Class
+
 ''' <summary>Drives Form1 as a user would: clicks its buttons and answers the dialogs that a click opens.</summary>
 Friend Module Ui
     Function Viewer(form As Form) As AxOfficeViewer.AxOfficeViewer

@@ -1,43 +1,25 @@
 Public Class ViewerTests
+    Inherits FormTest
+
     <Theory>
     <InlineData("btnCreateWord", "Untitled.doc", "Word")>
     <InlineData("btnCreateExcel", "Untitled.xls", "Excel")>
     <InlineData("btnCreatePpt", "Untitled.ppt", "PowerPoint")>
     Public Sub CreateStartsAnEmptyDocumentOfItsType(button As String, name As String, application As String)
-        Using form As New OfficeViewer.Form1
-            form.Show()
-            Click(form, button)
-            Assert.True(Viewer(form).IsOpened)
-            Assert.Equal(name, Viewer(form).DocumentName)
-            Assert.Equal("", Part(Of TextBox)(form).Text)
-            Assert.Equal(application, Part(Of ToolStrip)(form).Items(0).Text)
-        End Using
+        Click(Form, button)
+        Assert.True(Viewer(Form).IsOpened)
+        Assert.Equal(name, Viewer(Form).DocumentName)
+        Assert.Equal("", Part(Of TextBox)(Form).Text)
+        Assert.Equal(application, Part(Of ToolStrip)(Form).Items(0).Text)
     End Sub
 
     <Fact>
     Public Sub OpenLocalFileShowsTheChosenFile()
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
         File.WriteAllText(path, "a;b")
-        Using form As New OfficeViewer.Form1
-            form.Show()
-            Click(form, "btnOpenLocal", path)
-            Assert.Equal(IO.Path.GetFileName(path), Viewer(form).DocumentName)
-            Assert.Equal("a;b", Part(Of TextBox)(form).Text)
-        End Using
-    End Sub
-End Class
-
-Public Class DocumentButtonTests
-    Implements IDisposable
-
-    Private ReadOnly Form As New OfficeViewer.Form1
-
-    Public Sub New()
-        Form.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Dispose()
+        Click(Form, "btnOpenLocal", path)
+        Assert.Equal(IO.Path.GetFileName(path), Viewer(Form).DocumentName)
+        Assert.Equal("a;b", Part(Of TextBox)(Form).Text)
     End Sub
 
     <Fact>
