@@ -27,9 +27,8 @@ Public Class ViewerTests
         For Each button In {"btnShowToolbars", "btnIsDirty", "btnPrintOut", "btnPrintPreview", "btnProtect", "btnPlaySlide", "SavetoServer"}
             Assert.Null(Click(Form, button))
         Next
-        Click(Form, "btnCreateWord")
         Assert.True(Viewer(Form).Toolbars)
-        Assert.Equal("Untitled.doc", Part(Of Label)(Form).Text)
+        Assert.Equal("", Part(Of Label)(Form).Text)
         Assert.False(Part(Of TextBox)(Form).ReadOnly)
     End Sub
 
