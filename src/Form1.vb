@@ -156,11 +156,9 @@ Public Class Form1
                 Exit Sub
             End Try
 
-            Dim fileName As String
             ' The document name is appended to the server's download folder path to tell the user
             ' where the uploaded file can be fetched.
-            fileName = AxOfficeViewer1.DocumentName
-            MessageBox.Show("Upload successfully! You can download the file from http://www.demo-server.example/demo/" + fileName)
+            MessageBox.Show("Upload successfully! You can download the file from http://www.demo-server.example/demo/" + AxOfficeViewer1.DocumentName)
         End If
     End Sub
 
