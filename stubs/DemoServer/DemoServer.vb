@@ -43,11 +43,11 @@ Public Module DemoServer
         Dim body = New StreamReader(request.InputStream, Latin1).ReadToEnd()
         Dim boundary = vbCrLf & "--" & request.ContentType.Substring(request.ContentType.IndexOf("boundary=") + 9)
         For Each part In body.Split({boundary}, StringSplitOptions.None)
-            Dim name = part.IndexOf("filename=""")
-            If name < 0 Then Continue For
-            name += 10
-            Dim content = part.IndexOf(vbCrLf & vbCrLf) + 4
-            Uploads(part.Substring(name, part.IndexOf("""", name) - name)) = Latin1.GetBytes(part.Substring(content))
+            Dim nameStart = part.IndexOf("filename=""")
+            If nameStart < 0 Then Continue For
+            nameStart += 10
+            Dim contentStart = part.IndexOf(vbCrLf & vbCrLf) + 4
+            Uploads(part.Substring(nameStart, part.IndexOf("""", nameStart) - nameStart)) = Latin1.GetBytes(part.Substring(contentStart))
         Next
     End Sub
 End Module
